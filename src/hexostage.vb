@@ -158,6 +158,15 @@ Public Class hexoosettable
     Sub setValues(ByVal cWidth As Integer, ByVal cHeight As Integer)
         hexoStageObj.setValues(cWidth, cHeight)
     End Sub
+    ''' <summary>
+    ''' Every tray entry goes back to the tray (entry 0 stays notUsed) and the board is cleared.
+    ''' </summary>
+    Sub initSetTable()
+        For sIX = 1 To SetTable.Length - 1
+            SetTable(sIX).type = setTYPE.inLIB
+        Next sIX
+        hexoStageObj.initStage()
+    End Sub
 
     Public Sub New(ByVal _title As String, ByVal _col As String, ByVal _row As String, ByVal _map As String, _
                    ByVal _icon As Icon, ByVal _backimage As Bitmap, ByVal _notused As String)
@@ -299,6 +308,23 @@ Public Class hexoset
     Public hexoElmNo As Integer
     Public hexoRect As Rectangle
 
+    Public Sub New()
+        elm = New hexoelm
+    End Sub
+    ''' <summary>
+    ''' x is the left edge of the piece's 25 x 50 slot in the 900 x 50 tray image.
+    ''' </summary>
+    Public Sub New(ByVal _IX As Integer, ByVal _ID As String, ByVal _type As setTYPE,
+                   ByVal _hexoElmTop As Integer, ByVal _hexoElmNo As Integer, ByVal x As Integer)
+        Me.New()
+        IX = _IX
+        ID = _ID
+        type = _type
+        hexoElmTop = _hexoElmTop
+        hexoElmNo = _hexoElmNo
+        hexoRect = New Rectangle(x, 0, 25, 50)
+    End Sub
+
     ''' <summary>
     ''' elm is filled through copyElm instead of taking srcSet's reference, so the two sets keep
     ''' separate hexoelm objects.
@@ -362,6 +388,32 @@ Public Class hexostage
     Dim libG As Graphics
     Dim wImage As Bitmap
     Const NOTEMP As Integer = -1
+
+    ''' <summary>
+    ''' The stage is 100 px a cell; _map lists the blocked cells that initStage marks.
+    ''' </summary>
+    Public Sub New(ByVal _title As String, ByVal _col As String, ByVal _row As String, ByVal _map As String,
+                   ByVal _icon As Icon, ByVal _backimage As Bitmap)
+        COLNO = CInt(_col)
+        ROWNO = CInt(_row)
+        WIDTH = COLNO * 100
+        HEIGHT = ROWNO * 100
+        ICON = _icon
+        ReDim stageMap(COLNO - 1, ROWNO - 1)
+        stageTitle = _title
+        originalImage = _backimage
+        stageImage = New Bitmap(WIDTH, HEIGHT)
+        wImage = New Bitmap(WIDTH, HEIGHT)
+        originalLibrary = My.Resources.hexo_lib
+        stageLibrary = My.Resources.hexo_lib
+        originalOutLibrary = My.Resources.hexo_libr
+        imagehexo = My.Resources.hexostage
+        imageTemp = My.Resources.hexotemp
+        stageRect = New Rectangle(0, 0, WIDTH, HEIGHT)
+        canvasRect = stageRect
+        negCellStr = Split(_map, ",")
+        negNo = negCellStr.Length
+    End Sub
 
     Sub initStage()
         Dim tmpX As Integer
