@@ -55,7 +55,10 @@ Public Class vhexoMINOinterface
     End Sub
     ' **************************************************************************************************
     Public Sub viewPento(ix As Integer)
-        hexoGameView.getOne(ix)
+        ' ix is a line of the list in its current order, -1 when nothing is selected.
+        If ix >= 0 Then
+            hexoGameView.getOne(hexoGameView.gameTitleTable(ix).game_no)
+        End If
     End Sub
     ' **************************************************************************************************
     Public Sub orderByGrAsc()
