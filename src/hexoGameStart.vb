@@ -10,21 +10,24 @@ Public Class hexoGameStart
     Private Sub PictureBox6_Click(sender As Object, e As EventArgs) Handles PictureBox6.Click
         Dim gameForm As New hexoMAX02
         gameForm.ShowDialog()
+        gameForm.Dispose()
     End Sub
 
     Private Sub PictureBox9_Click(sender As Object, e As EventArgs) Handles PictureBox9.Click
         Dim hexoGameView As New hexoMINOView
         hexoGameView.ShowDialog()
-
+        hexoGameView.Dispose()
     End Sub
 
     Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
         Dim gameForm As New hexoMAX01
         gameForm.ShowDialog()
+        gameForm.Dispose()
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
         Dim gameForm As New hexoMAX03
         gameForm.ShowDialog()
+        gameForm.Dispose()
     End Sub
 End Class
