@@ -22,7 +22,7 @@ Public Class hexointerface
             ByVal _title As String, ByVal _col As String, ByVal _row As String,
             ByVal _map As String, ByVal _icon As Icon, ByVal _backimage As Bitmap, ByVal _notused As String)
 
-        ' If construction fails, the message is shown and this object is still created.
+        ' If construction fails, the message is shown and the error is passed on to the caller.
         Try
             gameLogic = New hexogame(gCanvas, gLibrary, width, height, _title, _col, _row, _map, _icon, _backimage, _notused)
 
@@ -33,6 +33,7 @@ Public Class hexointerface
 
         Catch ex As Exception
             MsgBox("hexointerface:" + ex.Message)
+            Throw
         End Try
 
     End Sub
