@@ -446,6 +446,8 @@ Public Class hexostage
             Next tmpI
         End If
         stageIG.DrawImage(originalImage, stageRect, stageRect, GraphicsUnit.Pixel)
+        stageIG.Dispose()
+        stageLibraryG.Dispose()
         ' Replaces the library image with the resource bitmap, dropping any marks for placed
         ' pieces.
         stageLibrary = My.Resources.hexo_lib
@@ -519,6 +521,8 @@ Public Class hexostage
         ' Covers the piece's slot in the library image with originalOutLibrary. resethexo paints
         ' originalLibrary back over the same hexoRect.
         stageLibraryG.DrawImage(originalOutLibrary, currsethexo.hexoRect, currsethexo.hexoRect, GraphicsUnit.Pixel)
+        stageIG.Dispose()
+        stageLibraryG.Dispose()
     End Sub
     Sub resethexo(ByVal sethexo As hexoset)
 
@@ -536,6 +540,8 @@ Public Class hexostage
             stageMap(srcElm.hexoCellDest(cellIX).X, srcElm.hexoCellDest(cellIX).Y) = 0
         Next cellIX
         stageLibraryG.DrawImage(originalLibrary, sethexo.hexoRect, sethexo.hexoRect, GraphicsUnit.Pixel)
+        stageIG.Dispose()
+        stageLibraryG.Dispose()
     End Sub
     Sub drawImage(ByVal gCanvas As Graphics, ByVal gLibrary As Graphics, ByVal currSethexo As hexoset)
         drawCanvasImage(gCanvas, currSethexo)
@@ -565,6 +571,7 @@ Public Class hexostage
         End If
 
         gCanvas.DrawImage(wImage, canvasRect, stageRect, GraphicsUnit.Pixel)
+        gwImage.Dispose()
 
     End Sub
 
@@ -588,6 +595,7 @@ Public Class hexoview
     Sub initImage()
         Dim canvasG As Graphics = Graphics.FromImage(canvasImage)
         canvasG.Clear(Color.DarkGray)
+        canvasG.Dispose()
     End Sub
     Sub drawhexo(ByVal _drawSet As hexoset)
         Dim tmpN As Integer
@@ -595,6 +603,7 @@ Public Class hexoview
         For tmpN = 0 To 5
             canvasG.DrawImage(imagehexo, _drawSet.elm.hexoImgDest(tmpN), _drawSet.elm.hexoImgSrc(tmpN), GraphicsUnit.Pixel)
         Next tmpN
+        canvasG.Dispose()
     End Sub
     Sub drawhexoBlack(ByVal _drawSet As hexoset)
         Dim tmpN As Integer
@@ -602,6 +611,7 @@ Public Class hexoview
         For tmpN = 0 To 5
             canvasG.DrawImage(imagehexoB, _drawSet.elm.hexoImgDest(tmpN), _drawSet.elm.hexoImgSrc(tmpN), GraphicsUnit.Pixel)
         Next tmpN
+        canvasG.Dispose()
     End Sub
     Function getImage() As Bitmap
         ' A clone is returned so callers cannot draw on canvasImage.

@@ -238,12 +238,14 @@ Partial Public Class vhexoGameView
                     ' Image.FromFile keeps the file locked until the bitmap is disposed.
                     bmpFN.Dispose()
                 Else
+                    font.Dispose()
                     printNow = 0
                     Return False
                 End If
             Next
             yy += 270
         Next
+        font.Dispose()
         ' True means entries remain for another page.
         If printNow < gameTitleTable.Length Then
             Return True

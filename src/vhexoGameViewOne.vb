@@ -39,7 +39,9 @@ Partial Public Class vhexoGameView
         Dim jpgFN = "hexoMINO" + CDate(config(1)).Ticks.ToString + "S.jpg"
         If Not IO.File.Exists(jpgFN) Then
             Dim thumb As New Bitmap(10 * wwidth, 10 * wheight)
-            Graphics.FromImage(thumb).DrawImage(aField, New Rectangle(0, 0, thumb.Width, thumb.Height), rcDraw, GraphicsUnit.Pixel)
+            Using thumbG As Graphics = Graphics.FromImage(thumb)
+                thumbG.DrawImage(aField, New Rectangle(0, 0, thumb.Width, thumb.Height), rcDraw, GraphicsUnit.Pixel)
+            End Using
             thumb.Save(jpgFN, Imaging.ImageFormat.Jpeg)
             thumb.Dispose()
         End If
