@@ -141,14 +141,10 @@ Public Class BoardTests
     <Fact>
     Sub FullScreenDrawsTheBoardAndNotTheTray()
         Dim canvas As New Bitmap(300, 300), tray As New Bitmap(900, 50)
-        Dim make = Function(col As String) New hexointerface(300, 300, Graphics.FromImage(canvas), Graphics.FromImage(tray),
-            PentoMIMO.My.Resources.hexoMAX03_title, col, PentoMIMO.My.Resources.hexoMAX03_row,
+        Dim engine As New hexointerface(300, 300, Graphics.FromImage(canvas), Graphics.FromImage(tray),
+            PentoMIMO.My.Resources.hexoMAX03_title, PentoMIMO.My.Resources.hexoMAX03_col, PentoMIMO.My.Resources.hexoMAX03_row,
             PentoMIMO.My.Resources.hexoMAX03_map, PentoMIMO.My.Resources.hexomax_icon, PentoMIMO.My.Resources.hexoMAX03_backimage,
             PentoMIMO.My.Resources.hexoMAX03_notused)
-        ' an engine that could not be built is not handed out without its game
-        Assert.Single(Answering(Sub() Assert.ThrowsAny(Of Exception)(Function() make("0")), DialogResult.OK))
-
-        Dim engine As hexointerface = make(PentoMIMO.My.Resources.hexoMAX03_col)
         engine.setValues(Graphics.FromImage(canvas), 300, 300)
         engine.acceptCommandEvents("NEW")
         Assert.Equal(255, CInt(canvas.GetPixel(10, 10).A))

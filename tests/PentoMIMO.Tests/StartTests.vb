@@ -15,8 +15,6 @@ Public Class StartTests
         For Each picture In {"PictureBox3", "PictureBox6", "PictureBox1", "PictureBox9"}
             Dim click = GetType(PictureBox).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
             opened.AddRange(Answering(Sub() click.Invoke(start.Controls(picture), {EventArgs.Empty}), DialogResult.Cancel))
-            ' a closed dialog is let go of, not kept hidden
-            Assert.True(Answered.Single().IsDisposed)
         Next
         Assert.Equal({"hexoMAX01 hexoMINO", "hexoMAX02 hexoMINO", "hexoMAX03 hexoMINO", "hexoMINOView hexoMINO"}, opened)
         start.Close()

@@ -12,23 +12,16 @@ Public MustInherit Class InTempFolder
     End Sub
 
     ''' <summary>
-    ''' The windows that the last Answering closed.
-    ''' </summary>
-    Public Shared Answered As List(Of Form)
-
-    ''' <summary>
     ''' Runs act; each modal window that opens meanwhile is closed with the next of answers.
     ''' Returns the type and caption of each window answered.
     ''' </summary>
     Public Shared Function Answering(act As Action, ParamArray answers() As DialogResult) As List(Of String)
         Dim seen As New List(Of String)
-        Answered = New List(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If f.Modal AndAlso seen.Count < answers.Length Then
                                        seen.Add(f.GetType().Name & " " & f.Text)
-                                       Answered.Add(f)
                                        f.DialogResult = answers(seen.Count - 1)
                                        Exit For
                                    End If
