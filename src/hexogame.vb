@@ -1,7 +1,7 @@
 Imports System.Drawing
 ''' <summary>
 ''' Game state for one board: the held piece in currhexoSet, the board and tray in hexoSetTable, and
-''' the mouse gesture flags. currhexoSet.IX of -1 means no piece is held.
+''' the mouse gesture flags. currhexoSet.IX of NOTEMP (-1) means no piece is held.
 ''' </summary>
 Public Class hexogame
 
@@ -82,7 +82,7 @@ Public Class hexogame
         clickDone = False
         newTemp = False
         ' Start with no piece held, so pointer and key actions begin from the tray.
-        Me.currhexoSet.IX = -1
+        Me.currhexoSet.IX = NOTEMP
 
 
         ' Start time of this game, written to the history line when the board is solved.
@@ -99,7 +99,7 @@ Public Class hexogame
     'move LIB hexo to Hexo stage
     Public Sub selecthexoFromLib(ByVal xPoint As Integer)
         ' A held piece must be placed or returned before another is taken from the tray.
-        If currhexoSet.IX <> -1 Then Exit Sub
+        If currhexoSet.IX <> NOTEMP Then Exit Sub
         ' A tray piece enters at the middle column of the top row.
         currhexoSet.CRN.X = hexostage.COLNO / 2
         currhexoSet.CRN.Y = 0
@@ -110,7 +110,7 @@ Public Class hexogame
 
     Public Sub selecthexo(ByVal stepP As Integer)
 
-        If Me.currhexoSet.IX <> -1 Then
+        If Me.currhexoSet.IX <> NOTEMP Then
             Me.currhexoSet.copySet(hexoSetTable.selecthexo(Me.currhexoSet, stepP))
             drawImage()
         End If
@@ -118,15 +118,15 @@ Public Class hexogame
     'return hexo to the library
     Public Sub returnhexo()
 
-        If Me.currhexoSet.IX <> -1 Then
-            Me.currhexoSet.IX = -1
+        If Me.currhexoSet.IX <> NOTEMP Then
+            Me.currhexoSet.IX = NOTEMP
             drawImage()
         End If
     End Sub
 
     Public Sub changehexo(ByVal stepP As Integer)
 
-        If Me.currhexoSet.IX <> -1 Then
+        If Me.currhexoSet.IX <> NOTEMP Then
 
             Me.currhexoSet.copySet(hexoSetTable.changehexo(Me.currhexoSet, stepP))
             drawImage()
@@ -135,12 +135,12 @@ Public Class hexogame
 
     Public Sub sethexo()
 
-        If Me.currhexoSet.IX <> -1 Then
+        If Me.currhexoSet.IX <> NOTEMP Then
 
             ' On failure the piece stays held so the player can move it and try again.
             Dim success As Boolean = hexoSetTable.sethexo(Me.currhexoSet)
             If success Then
-                Me.currhexoSet.IX = -1
+                Me.currhexoSet.IX = NOTEMP
                 ' Saving starts a new game, so the drawImage after it paints the fresh board.
                 If hexoSetTable.checkGameEnd() Then
                     saveFinishedGame()
@@ -170,7 +170,7 @@ Public Class hexogame
         ' With a piece held, a press counts as a grab only on one of its six cells. With none
         ' held, the press takes whatever gethexo returns for that cell and marks it as newly
         ' picked.
-        If Me.currhexoSet.IX <> -1 Then
+        If Me.currhexoSet.IX <> NOTEMP Then
 
             If xyPoint = Me.currhexoSet.elm.hexoCellDest(0) Or _
                xyPoint = Me.currhexoSet.elm.hexoCellDest(1) Or _
@@ -209,13 +209,13 @@ Public Class hexogame
             ' A drag released off the board returns the piece. On the board it is placed at the
             ' release cell, and it stays held if placement fails.
             If xyPoint.X < 0 Or xyPoint.X >= hexostage.COLNO Or xyPoint.Y < 0 Or xyPoint.Y >= hexostage.ROWNO Then
-                Me.currhexoSet.IX = -1
+                Me.currhexoSet.IX = NOTEMP
             Else
                 Me.currhexoSet.CRN = xyPoint
                 Me.currhexoSet.elm.updateDest(Me.currhexoSet.CRN)
                 success = hexoSetTable.sethexo(Me.currhexoSet)
                 If success Then
-                    Me.currhexoSet.IX = -1
+                    Me.currhexoSet.IX = NOTEMP
                     If hexoSetTable.checkGameEnd() Then
                         saveFinishedGame()
                     End If
@@ -223,7 +223,7 @@ Public Class hexogame
             End If
         ElseIf moveDone = True And clickDone = False Then
             ' A drag with no click recorded returns the piece to the tray.
-            Me.currhexoSet.IX = -1
+            Me.currhexoSet.IX = NOTEMP
         End If
 
         drawImage()
@@ -275,7 +275,7 @@ Public Class hexogame
     End Sub
     Public Sub acceptMouseMove(ByVal xyPoint As Point)
         ' Redraws only when the pointer enters a new cell, not on every pixel of movement.
-        If Me.currhexoSet.IX <> -1 And xyPoint <> Me.currhexoSet.CRN Then
+        If Me.currhexoSet.IX <> NOTEMP And xyPoint <> Me.currhexoSet.CRN Then
 
             Me.currhexoSet.CRN = xyPoint
             Me.currhexoSet.elm.updateDest(Me.currhexoSet.CRN)

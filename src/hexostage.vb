@@ -559,7 +559,7 @@ Public Class hexostage
         ' The buffer is then scaled from stageRect to canvasRect.
         gwImage.DrawImage(stageImage, 0, 0)
 
-        If currSethexo.IX <> -1 Then
+        If currSethexo.IX <> NOTEMP Then
             srcElm.copyElm(currSethexo.elm)
             ' The preview is drawn whether or not checkCell would accept the position.
             For cellIX = 0 To 5
