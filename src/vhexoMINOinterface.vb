@@ -24,9 +24,8 @@ Public Class vhexoMINOinterface
     Public Sub acceptCommandExit()
         Dim ans As Integer
         ans = MessageBox.Show("Ends (OK) ? or Not (Cancel) ? ", "hexoMINO ", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
-        ' MessageBox.Show returns a DialogResult; OK is 1, so Cancel or closing the box leaves the
-        ' program running.
-        If ans = 1 Then
+        ' Cancel or closing the box leaves the program running.
+        If ans = DialogResult.OK Then
             Application.Exit()
         End If
     End Sub
