@@ -170,12 +170,10 @@ Public Class hexoosettable
 
     Public Sub New(ByVal _title As String, ByVal _col As String, ByVal _row As String, ByVal _map As String, _
                    ByVal _icon As Icon, ByVal _backimage As Bitmap, ByVal _notused As String)
-        Dim p_col As Integer
         Dim sIX As Integer
 
         hexoElmData = New hexoelmtable
         hexoStageObj = New hexostage(_title, _col, _row, _map, _icon, _backimage)
-        p_col = _row
         sIX = 0
 
         ' Entry 0 is a placeholder with a single variant. Entries 1 to 35 each own eight variants
@@ -420,7 +418,6 @@ Public Class hexostage
         Dim tmpY As Integer
         Dim tmpI As Integer
         Dim stageIG As Graphics = Graphics.FromImage(stageImage)
-        Dim stageLibraryG As Graphics = Graphics.FromImage(stageLibrary)
 
         ' The map is cleared before blocked cells are marked, so listed cells always end up
         ' blocked.
@@ -447,7 +444,6 @@ Public Class hexostage
         End If
         stageIG.DrawImage(originalImage, stageRect, stageRect, GraphicsUnit.Pixel)
         stageIG.Dispose()
-        stageLibraryG.Dispose()
         ' Replaces the library image with the resource bitmap, dropping any marks for placed
         ' pieces.
         stageLibrary = My.Resources.hexo_lib
@@ -509,14 +505,12 @@ Public Class hexostage
 
     Sub sethexo(ByVal currsethexo As hexoset)
         Dim cellIX As Integer
-        Dim srcElm As New hexoelm
         Dim stageIG As Graphics = Graphics.FromImage(stageImage)
         Dim stageLibraryG As Graphics = Graphics.FromImage(stageLibrary)
 
-        srcElm.copyElm(currsethexo.elm)
         For cellIX = 0 To 5
-            stageIG.DrawImage(imagehexo, srcElm.hexoImgDest(cellIX), srcElm.hexoImgSrc(cellIX), GraphicsUnit.Pixel)
-            stageMap(srcElm.hexoCellDest(cellIX).X, srcElm.hexoCellDest(cellIX).Y) = currsethexo.IX
+            stageIG.DrawImage(imagehexo, currsethexo.elm.hexoImgDest(cellIX), currsethexo.elm.hexoImgSrc(cellIX), GraphicsUnit.Pixel)
+            stageMap(currsethexo.elm.hexoCellDest(cellIX).X, currsethexo.elm.hexoCellDest(cellIX).Y) = currsethexo.IX
         Next
         ' Covers the piece's slot in the library image with originalOutLibrary. resethexo paints
         ' originalLibrary back over the same hexoRect.
@@ -527,17 +521,15 @@ Public Class hexostage
     Sub resethexo(ByVal sethexo As hexoset)
 
         Dim cellIX As Integer
-        Dim srcElm As New hexoelm
         Dim tmpRct As New Rectangle(0, 0, 100, 100)
         Dim stageIG As Graphics = Graphics.FromImage(stageImage)
         Dim stageLibraryG As Graphics = Graphics.FromImage(stageLibrary)
 
-        srcElm.copyElm(sethexo.elm)
         For cellIX = 0 To 5
             ' Cells are repainted from a fixed region of imagehexo, not from the piece's
             ' hexoImgSrc.
-            stageIG.DrawImage(imagehexo, srcElm.hexoImgDest(cellIX), tmpRct, GraphicsUnit.Pixel)
-            stageMap(srcElm.hexoCellDest(cellIX).X, srcElm.hexoCellDest(cellIX).Y) = 0
+            stageIG.DrawImage(imagehexo, sethexo.elm.hexoImgDest(cellIX), tmpRct, GraphicsUnit.Pixel)
+            stageMap(sethexo.elm.hexoCellDest(cellIX).X, sethexo.elm.hexoCellDest(cellIX).Y) = 0
         Next cellIX
         stageLibraryG.DrawImage(originalLibrary, sethexo.hexoRect, sethexo.hexoRect, GraphicsUnit.Pixel)
         stageIG.Dispose()
@@ -553,19 +545,17 @@ Public Class hexostage
     Sub drawCanvasImage(ByVal gCanvas As Graphics, ByVal currSethexo As hexoset)
         Dim cellIX As Integer
         Dim gwImage As Graphics = Graphics.FromImage(wImage)
-        Dim srcElm As New hexoelm
 
         ' The frame is composed in wImage first, so the preview piece never touches stageImage.
         ' The buffer is then scaled from stageRect to canvasRect.
         gwImage.DrawImage(stageImage, 0, 0)
 
         If currSethexo.IX <> NOTEMP Then
-            srcElm.copyElm(currSethexo.elm)
             ' The preview is drawn whether or not checkCell would accept the position.
             For cellIX = 0 To 5
-                If srcElm.hexoCellDest(cellIX).X >= 0 And srcElm.hexoCellDest(cellIX).X <= COLNO And
-                  srcElm.hexoCellDest(cellIX).Y >= 0 And srcElm.hexoCellDest(cellIX).Y <= ROWNO Then
-                    gwImage.DrawImage(imageTemp, srcElm.hexoImgDest(cellIX), srcElm.hexoImgSrc(cellIX), GraphicsUnit.Pixel)
+                If currSethexo.elm.hexoCellDest(cellIX).X >= 0 And currSethexo.elm.hexoCellDest(cellIX).X <= COLNO And
+                  currSethexo.elm.hexoCellDest(cellIX).Y >= 0 And currSethexo.elm.hexoCellDest(cellIX).Y <= ROWNO Then
+                    gwImage.DrawImage(imageTemp, currSethexo.elm.hexoImgDest(cellIX), currSethexo.elm.hexoImgSrc(cellIX), GraphicsUnit.Pixel)
                 End If
             Next cellIX
         End If
