@@ -2,10 +2,9 @@ Public Class hexoMINOView
     Public Shared hexoInterFace As vhexoMINOinterface
     Private Sub hexoMINOView_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim picCanvas As Graphics = Me.Canvas.CreateGraphics
-        Dim listTextBox As ListBox = hexoMAXList
         Me.Text = My.Resources.hexoMAX_title_for_all
         Me.hexoMAX_symbol.Image = My.Resources.hexoMINO_symbol
-        PentoMIMO.hexoMINOView.hexoInterFace = New vhexoMINOinterface(picCanvas, listTextBox)
+        PentoMIMO.hexoMINOView.hexoInterFace = New vhexoMINOinterface(picCanvas, hexoMAXList)
 
         Try
             ' Every control except Exit is disabled, so Exit stays usable when the check fails.
@@ -34,8 +33,7 @@ Public Class hexoMINOView
     End Sub
     Private Sub hexoMAXList_SelectedIndexChanged(sender As Object, e As EventArgs) Handles hexoMAXList.SelectedIndexChanged
         ' SelectedIndex is -1 when nothing is selected, and that value is passed on unchanged.
-        Dim selected As Integer = Me.hexoMAXList.SelectedIndex
-        PentoMIMO.hexoMINOView.hexoInterFace.viewPento(selected)
+        PentoMIMO.hexoMINOView.hexoInterFace.viewPento(Me.hexoMAXList.SelectedIndex)
     End Sub
     Private Sub orderByGrAsc_CheckedChanged(sender As Object, e As EventArgs) Handles orderByGrAsc.CheckedChanged
         ' CheckedChanged fires on both the radio button losing its check and the one gaining it,

@@ -139,8 +139,6 @@ Partial Public Class vhexoGameView
 
     ' **************************************************************************************************
     Public Sub drawAnime()
-        Dim hexoMINOView As New hexoMINOView
-
         If Not hexoSelected Then
             Return
         End If
@@ -170,8 +168,6 @@ Partial Public Class vhexoGameView
     ' **************************************************************************************************
     Public Function drawAnimeOnehexo() As Boolean
         Dim ans As Boolean = True
-
-        Dim hexoMINOView As New hexoMINOView
 
         If Not hexoSelected Then
             hexoMINOView.hexoMINOTimer1.Enabled = False
