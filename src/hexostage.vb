@@ -436,7 +436,7 @@ Public Class hexostage
                     ' negCellStr holds 1-based cell numbers counted row by row from cell (0,0).
                     ' With COLNO 10, "23" gives 22, so X = 2 and Y = Floor(2.2) = 2. The "/" here
                     ' is floating division, hence the Floor.
-                    tmpX = Math.Floor(CInt(negCellStr(tmpI) - 1) Mod COLNO)
+                    tmpX = CInt(negCellStr(tmpI) - 1) Mod COLNO
                     tmpY = Math.Floor((CInt(negCellStr(tmpI) - 1) / COLNO))
                     stageMap(tmpX, tmpY) = -1
                 End If
