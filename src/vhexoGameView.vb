@@ -225,14 +225,14 @@ Partial Public Class vhexoGameView
                     ' File.GetAttributes throws if no file with this name exists after getOne.
                     Dim fa As IO.FileAttributes = IO.File.GetAttributes(jpgFN)
                     IO.File.SetAttributes(jpgFN, fa Or IO.FileAttributes.Hidden)
-                    Dim bmpFN As Bitmap = Image.FromFile(jpgFN)
+                    Dim thumbnail As Bitmap = Image.FromFile(jpgFN)
 
                     _gPrint.DrawString(CDate(config(1)), font, Brushes.Black, xx, yy)
-                    _gPrint.DrawImage(bmpFN, xx, yy + 20, bmpFN.Width, bmpFN.Height)
+                    _gPrint.DrawImage(thumbnail, xx, yy + 20, thumbnail.Width, thumbnail.Height)
                     xx += 250
                     printNow += 1
                     ' Image.FromFile keeps the file locked until the bitmap is disposed.
-                    bmpFN.Dispose()
+                    thumbnail.Dispose()
                 Else
                     font.Dispose()
                     printNow = 0
