@@ -35,7 +35,7 @@ Public Class hexogame
     Protected gCanvas As Graphics
     Protected gLibrary As Graphics
 
-    Public Sub new(ByVal gCanvas As Graphics, ByVal gLibrary As Graphics, ByVal cWidth As Integer, ByVal cHeight As Integer _
+    Public Sub New(ByVal gCanvas As Graphics, ByVal gLibrary As Graphics, ByVal cWidth As Integer, ByVal cHeight As Integer _
               , ByVal _title As String, ByVal _col As String, ByVal _row As String _
             , ByVal _map As String, ByVal _icon As Icon, ByVal _backimage As Bitmap, ByVal _notused As String)
 
